@@ -75,7 +75,9 @@ Public Class Form1
         H_Y = Cos(HRad) * 50
 
         ' The face is drawn first so the hands stay on top of it.
-        e.Graphics.DrawImage(My.Resources.文字盤2, 0, 0, 200, 200)      ' 文字盤描画
+        Using face As Bitmap = My.Resources.文字盤2                     ' the property makes a new bitmap each time
+            e.Graphics.DrawImage(face, 0, 0, 200, 200)                  ' 文字盤描画
+        End Using
         e.Graphics.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias    ' 線をスムーシング
         ' Screen Y grows downward, so Y is subtracted to make 0 degrees point up from the center
         ' (100, 100).

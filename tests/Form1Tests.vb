@@ -61,6 +61,14 @@ Public Class Form1Tests
                 Raise(form, "OnPaint", New PaintEventArgs(g, New Rectangle(0, 0, 200, 200)))
             End Using
         Loop Until DateTime.Now.ToString("T") = now.ToString("T")
+        ' Each paint releases the face picture it loads, so repaints don't pile up memory.
+        Dim before = Process.GetCurrentProcess().WorkingSet64
+        Using g = Graphics.FromImage(face)
+            For i = 1 To 500
+                Raise(form, "OnPaint", New PaintEventArgs(g, New Rectangle(0, 0, 200, 200)))
+            Next
+        End Using
+        Assert.InRange(Process.GetCurrentProcess().WorkingSet64 - before, Long.MinValue, 20000000)
         form.Close()
         AssertHand(face, now.Second * 6, 82)
         AssertHand(face, now.Minute * 6, 62)
